@@ -6,7 +6,7 @@ Imports System.Management
 
 Public Class Form1
 
-    Private connString As String = "Server=203.0.113.10;Database=example_labdata;uid=example_user;pwd=YOUR_PASSWORD"
+    Private connString As String = My.Settings.connString
 
 #Region "Functions & Licensing"
 

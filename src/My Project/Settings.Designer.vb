@@ -54,6 +54,14 @@ Namespace My
                 Me("bottom") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("Server=127.0.0.1;Database=example_labdata;uid=example_user;pwd=YOUR_PASSWORD")>
+        Public ReadOnly Property connString() As String
+            Get
+                Return CType(Me("connString"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
