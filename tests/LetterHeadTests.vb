@@ -39,7 +39,7 @@ Public Class LetterHeadTests
             Assert.Equal(New Size(300, 40), images.pbheader.Image.Size)
             Dim pdf = StampTests.TwoPagePdf()
             StampTests.Download(form, pdf)
-            StampTests.AssertStamped(pdf.Replace(".pdf", "_output.pdf"), File.ReadAllBytes(chosen), File.ReadAllBytes(Path.Combine(Ui.Images, "footer.jpg")))
+            StampTests.AssertStamped(pdf.Replace(".pdf", "_output.pdf"))
             images.Close()
             form.Close()
         Finally
@@ -62,7 +62,7 @@ Public Class LetterHeadTests
         images.Close()
         Dim pdf = StampTests.TwoPagePdf()
         StampTests.Download(form, pdf)
-        StampTests.AssertStamped(pdf.Replace(".pdf", "_output.pdf"), File.ReadAllBytes(Path.Combine(Ui.Images, "header.jpg")), File.ReadAllBytes(Path.Combine(Ui.Images, "footer.jpg")))
+        StampTests.AssertStamped(pdf.Replace(".pdf", "_output.pdf"))
         form.Close()
     End Sub
 

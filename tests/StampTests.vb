@@ -28,8 +28,13 @@ Public Class StampTests
         Return Answering(Sub() form.Button2.PerformClick())
     End Function
 
-    ''' <summary>Each page of output draws the header at the top and the footer at the bottom, at the settings' heights.</summary>
-    Friend Shared Sub AssertStamped(output As String, header As Byte(), footer As Byte())
+    ''' <summary>
+    ''' Each page of output draws the images folder's header at the top and its footer at the bottom, at the
+    ''' settings' heights.
+    ''' </summary>
+    Friend Shared Sub AssertStamped(output As String)
+        Dim header = File.ReadAllBytes(Path.Combine(Images, "header.jpg"))
+        Dim footer = File.ReadAllBytes(Path.Combine(Images, "footer.jpg"))
         Dim pages = Drawn(output)
         Assert.Equal(2, pages.Count)
         For Each page In pages
@@ -58,7 +63,7 @@ Public Class StampTests
         Dim pdf = TwoPagePdf()
         Dim output = Path.Combine(Path.GetDirectoryName(pdf), "letter_output.pdf")
         Assert.Equal({"File Saved Successfully:" & Environment.NewLine & output}, Download(form, pdf))
-        AssertStamped(output, File.ReadAllBytes(Path.Combine(Images, "header.jpg")), File.ReadAllBytes(Path.Combine(Images, "footer.jpg")))
+        AssertStamped(output)
         Assert.Equal("", form.txtdatapath.Text)
         Assert.Equal("", form.TextBox1.Text)
         form.Close()
