@@ -9,13 +9,9 @@ Public Class Form2
         txtlhtop.Value = My.Settings.top
         txtlhbottom.Value = My.Settings.bottom
 
-        Dim fs = New FileStream(appPath + "\images\header.jpg", FileMode.Open, FileAccess.Read)
-        pbheader.Image = Image.FromStream(fs)
-        fs.Close()
+        pbheader.Image = LoadImageUnLocked(appPath + "\images\header.jpg")
 
-        Dim fs1 = New FileStream(appPath + "\images\footer.jpg", FileMode.Open, FileAccess.Read)
-        pbfooter.Image = Image.FromStream(fs1)
-        fs1.Close()
+        pbfooter.Image = LoadImageUnLocked(appPath + "\images\footer.jpg")
     End Sub
     ''' <summary>
     ''' Copies the decoded picture into a new Bitmap, so the returned image no longer depends on the
@@ -45,9 +41,7 @@ Public Class Form2
             ' rather than the picked file.
             My.Computer.FileSystem.CopyFile(fd1.FileName, appPath + "\images\header.jpg", True)
 
-            Dim fs = New FileStream(appPath + "\images\header.jpg", FileMode.Open, FileAccess.Read)
-            pbheader.Image = Image.FromStream(fs)
-            fs.Close()
+            pbheader.Image = LoadImageUnLocked(appPath + "\images\header.jpg")
         End If
     End Sub
 
@@ -63,9 +57,7 @@ Public Class Form2
         If fd1.ShowDialog() = DialogResult.OK Then
             My.Computer.FileSystem.CopyFile(fd1.FileName, appPath + "\images\footer.jpg", True)
 
-            Dim fs = New FileStream(appPath + "\images\footer.jpg", FileMode.Open, FileAccess.Read)
-            pbfooter.Image = Image.FromStream(fs)
-            fs.Close()
+            pbfooter.Image = LoadImageUnLocked(appPath + "\images\footer.jpg")
         End If
     End Sub
 
