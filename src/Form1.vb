@@ -122,8 +122,8 @@ Public Class Form1
             Using reader As New PdfReader(src)
                 Using fs As New FileStream(dest, FileMode.Create, FileAccess.Write)
                     Using stamper As New PdfStamper(reader, fs)
-                        Dim hPath As String = IO.Path.Combine(Application.StartupPath, "images/header.jpg")
-                        Dim fPath As String = IO.Path.Combine(Application.StartupPath, "images/footer.jpg")
+                        Dim hPath As String = Path.Combine(Application.StartupPath, "images/header.jpg")
+                        Dim fPath As String = Path.Combine(Application.StartupPath, "images/footer.jpg")
 
                         If Not File.Exists(hPath) Or Not File.Exists(fPath) Then
                             Throw New Exception("Header ya Footer image 'images' folder mein nahi mili!")
