@@ -263,18 +263,14 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim cn As New SqlClient.SqlConnection
-        Dim dt As DateTime = DateTime.Now
-        Dim dt1 As String = dt.Month.ToString() + "/" + dt.Day.ToString() + "/" + dt.Year.ToString()
+        Dim cn As New SqlConnection
         Dim volsno As String
         Dim disk As New ManagementObject(String.Format("win32_logicaldisk.deviceid=""{0}:""", "C"))
         disk.Get()
         volsno = disk("VolumeSerialNumber").ToString()
         Dim dttrialact As New DataTable
-        Dim datatrialact As New SqlDataAdapter
-        Dim datatrialact1 As SqlDataAdapter
-        Dim cmdtrialact As New SqlClient.SqlCommand
-        Dim ds5 As New DataSet
+        Dim datatrialact As SqlDataAdapter
+        Dim cmdtrialact As New SqlCommand
         Try
             cn.ConnectionString = connString
             cn.Open()
@@ -282,8 +278,8 @@ Public Class Form1
             cmdtrialact.CommandType = CommandType.Text
             cmdtrialact.CommandText = "insert into tblrequest_pdfheader ([edate],[firm],[adress],[cp],[mob],[macid],[validity],[accode],[payment],[anydesk],[remarks],[skey],[current_status],[ftp]) " + "values (getdate(),'','','','',@macid,(getdate()+15),'',(SELECT SUBSTRING(CONVERT(VARCHAR(255), NEWID()),0,14)),'','','','1',''); select validity,payment,current_status from  tblrequest_pdfheader where macid=@macid order by rid desc"
             cmdtrialact.Parameters.AddWithValue("@macid", volsno)
-            datatrialact1 = New SqlDataAdapter(cmdtrialact)
-            datatrialact1.Fill(dttrialact)
+            datatrialact = New SqlDataAdapter(cmdtrialact)
+            datatrialact.Fill(dttrialact)
             If dttrialact.Rows.Count > 0 Then
                 Dim trialvalidity As DateTime = Convert.ToDateTime(dttrialact.Rows(0)("validity"))
                 Dim trialvaliditystr As String = trialvalidity.ToString("yyyy-MM-dd")
